@@ -25,7 +25,7 @@ Partial Public Class DelTemp
     ''' <summary>
     ''' The log lives beside the executable and is fixed once, when the class is first used.
     ''' </summary>
-    Public Shared logpath As String = Application.StartupPath & "\DeleteTempFiles.log"
+    Public Shared logpath As String = Path.Combine(Application.StartupPath, "DeleteTempFiles.log")
     Public Shared registered As Boolean
     Dim deletedFiles As Integer = 0
     Dim deletedFolders As Integer = 0
@@ -137,6 +137,12 @@ Partial Public Class DelTemp
             kaboom = globalcountdown
         End If
     End Sub
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ' Started by exits for an unregistered copy: the program ends with the exit screen's
+        ' countdown, 100 ticks of the default 100 ms.
+        endtime -= 0.1
+        If endtime = 0 Then End
+    End Sub
     Private Sub delete_log()
         Dim choice As DialogResult
         choice = MessageBox.Show("Are you sure you want to delete the log?", "Confirmation required!", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
@@ -233,31 +239,31 @@ Partial Public Class DelTemp
                 End If
                 ' These probes run for every child, matched or not, so listed folders are searched
                 ' again for the same names one level down.
-                If System.IO.Directory.Exists(d.FullName.ToString & "\Cookies") Then
+                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Cookies")) Then
                     populate(d.FullName.ToString, "Cookies", True)
                 End If
-                If System.IO.Directory.Exists(d.FullName.ToString & "\History") Then
+                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "History")) Then
                     populate(d.FullName.ToString, "History", True)
                 End If
-                If System.IO.Directory.Exists(d.FullName.ToString & "\Local Settings") Then
+                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Local Settings")) Then
                     populate(d.FullName.ToString, "Local Settings", False)
                 End If
-                If System.IO.Directory.Exists(d.FullName.ToString & "\Recent") Then
+                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Recent")) Then
                     populate(d.FullName.ToString, "Recent", True)
                 End If
-                If System.IO.Directory.Exists(d.FullName.ToString & "\Temp") Then
+                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Temp")) Then
                     populate(d.FullName.ToString, "Temp", True)
                 End If
-                If System.IO.Directory.Exists(d.FullName.ToString & "\Temporary Internet Files") Then
+                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Temporary Internet Files")) Then
                     populate(d.FullName.ToString, "Temporary Internet Files", True)
                 End If
-                If System.IO.Directory.Exists(d.FullName.ToString & "\Prefetch") Then
+                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Prefetch")) Then
                     populate(d.FullName.ToString, "Prefetch", True)
                 End If
-                If System.IO.Directory.Exists(d.FullName.ToString & "\Recycler") Then
+                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Recycler")) Then
                     populate(d.FullName.ToString, "Recycler", True)
                 End If
-                If System.IO.Directory.Exists(d.FullName.ToString & "\System Volume Information") Then
+                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "System Volume Information")) Then
                     populate(d.FullName.ToString, "System Volume Information", True)
                 End If
 
@@ -612,6 +618,7 @@ Partial Public Class DelTemp
             Timer1.Start()
         Else
             exitScreen.Close()
+            End
         End If
     End Sub
     Private Sub setRegistered()
@@ -658,10 +665,11 @@ Partial Public Class DelTemp
         Dim dfile As String
         Dim ddirec As String
         BaseDir = System.Environment.SpecialFolder.InternetCache
-        ' If Content.IE5 is missing, GetFiles throws DirectoryNotFoundException, which is caught
-        ' neither here nor in deleteme.
+        ' A missing Content.IE5 (the cache folder is "" under Mono) adds nothing to lsttif, and
+        ' deleteme goes on with the entry's own tree.
         Dim dir As String = System.Environment.GetFolderPath(BaseDir)
         dir = dir & "\Content.IE5"
+        If Not System.IO.Directory.Exists(dir) Then Exit Sub
 
         Dim i As Integer
         Dim array1() As String

@@ -46,21 +46,21 @@ Public Class about
     End Sub
 
 
-    Private ReadOnly regkey() As Byte = New Byte(23) {}
+    Private ReadOnly regkey() As Byte = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24}
 
     ' Define the initialization vector
-    Private ReadOnly regiv() As Byte = New Byte(7) {}
+    Private ReadOnly regiv() As Byte = {1, 2, 3, 4, 5, 6, 7, 8}
 
-    Private ReadOnly key() As Byte = New Byte(23) {}
-
-    ' Define the initialization vector
-    Private ReadOnly iv() As Byte = New Byte(7) {}
-
-
-    Private ReadOnly key2() As Byte = New Byte(23) {}
+    Private ReadOnly key() As Byte = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24}
 
     ' Define the initialization vector
-    Private ReadOnly iv2() As Byte = New Byte(7) {}
+    Private ReadOnly iv() As Byte = {1, 2, 3, 4, 5, 6, 7, 8}
+
+
+    Private ReadOnly key2() As Byte = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24}
+
+    ' Define the initialization vector
+    Private ReadOnly iv2() As Byte = {1, 2, 3, 4, 5, 6, 7, 8}
 
     Private des As New cTripleDES(key, iv)
     Private des2 As New cTripleDES(key2, iv2)
