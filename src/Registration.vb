@@ -760,6 +760,8 @@ Public Class Registration
         Dim reg As New Upgrade
         Me.Hide()
         reg.ShowDialog(Me)
+        ' Mono keeps a hidden dialog's ShowDialog running; closing it lets the start go on.
+        Me.Close()
     End Sub
     ' Placeholder key material; replace with the product's own bytes.
     Private ReadOnly key() As Byte = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24}
