@@ -14,9 +14,9 @@ Partial Public Class DelTemp
     Private Declare Function SHEmptyRecycleBin Lib "shell32.dll" Alias "SHEmptyRecycleBinA" (ByVal hWnd As Integer, ByVal pszRootPath As String, ByVal dwFlags As Integer) As Integer
     ''' <summary>
     ''' The ANSI entry point is used, so the drive name is passed as an ANSI string; the three ByRef
-    ''' Long arguments receive 64-bit byte counts.
+    ''' Long arguments receive 64-bit byte counts, and the result is a 32-bit BOOL.
     ''' </summary>
-    Private Declare Function GetDiskFreeSpaceEx Lib "kernel32" Alias "GetDiskFreeSpaceExA" (ByVal lpDirectoryName As String, ByRef lpFreeBytesAvailableToCaller As Long, ByRef lpTotalNumberOfBytes As Long, ByRef lpTotalNumberOfFreeBytes As Long) As Long
+    Private Declare Function GetDiskFreeSpaceEx Lib "kernel32" Alias "GetDiskFreeSpaceExA" (ByVal lpDirectoryName As String, ByRef lpFreeBytesAvailableToCaller As Long, ByRef lpTotalNumberOfBytes As Long, ByRef lpTotalNumberOfFreeBytes As Long) As Integer
 
     Public WithEvents TrayIcon As System.Windows.Forms.NotifyIcon
 
@@ -54,8 +54,7 @@ Partial Public Class DelTemp
     End Sub
     Public Shared Property DefInstance() As DelTemp
         Get
-            ' Builds a new form when none is stored or the stored one has been disposed;
-            ' RecursiveDeleteDirectory takes its window handle from here.
+            ' Builds a new form when none is stored or the stored one has been disposed.
             If m_vb6FormDefInstance Is Nothing OrElse m_vb6FormDefInstance.IsDisposed Then
                 m_InitializingDefInstance = True
                 m_vb6FormDefInstance = New DelTemp
@@ -409,13 +408,11 @@ Partial Public Class DelTemp
                         RecursiveDeleteDirectory(odir.FullName.ToString, AbDeleteSubDirectories, AbDeleteFolders)
                         If AbDeleteFolders = True Then
                             ' InStr uses the default binary comparison, so only a path holding
-                            ' upper-case RECYCLER triggers SHEmptyRecycleBin. recycle is
-                            ' overwritten for every subfolder and ends up describing the last one
-                            ' deleted.
+                            ' upper-case RECYCLER triggers SHEmptyRecycleBin. recycle stays
+                            ' EMPTIED until results reports it.
                             If InStr(odir.FullName.ToString, "RECYCLER") <> 0 Then
-                                SHEmptyRecycleBin(DefInstance.Handle.ToInt32(), "", SHERB_NOPROGRESSUI)
+                                SHEmptyRecycleBin(Me.Handle.ToInt32(), "", SHERB_NOPROGRESSUI)
                                 recycle = "EMPTIED"
-                            Else : recycle = "SKIPPED"
                             End If
                             System.IO.Directory.Delete(errfolder)
                             ListBox1.Items.Add("Deleted Directory: " & errfolder)
@@ -521,12 +518,10 @@ Partial Public Class DelTemp
         End If
     End Sub
     Private Sub loadSelected()
-        Dim temp As Integer = 0
+        Dim temp As Long = 0
         Try
             temp = DirSize(New DirectoryInfo(LstRun.SelectedItem.ToString))
-            ' temp is an Integer, so a folder above 2,147,483,647 bytes throws OverflowException,
-            ' which the Catch logs while the label shows 0. The division turns bytes into KB with
-            ' rounding: 1,536 bytes gives 1.5, stored as 2.
+            ' The division turns bytes into KB with rounding: 1,536 bytes gives 1.5, stored as 2.
             temp = temp / 1024
         Catch
             ListBox1.Items.Add("Error sizing directories!")
@@ -539,7 +534,7 @@ Partial Public Class DelTemp
     ''' loadSelected, and item 0 is left selected.
     ''' </summary>
     Private Sub loadTotal()
-        Dim temp As Integer = 0
+        Dim temp As Long = 0
         Dim i As Integer = 0
         i = LstRun.Items.Count
         Do While i > 0
@@ -571,6 +566,7 @@ Partial Public Class DelTemp
         ListBox1.Items.Add("----------------------------------------")
         ' The counters are cleared only here, so they accumulate across every folder handled in
         ' one deleteme call.
+        recycle = "SKIPPED"
         deletedFiles = 0
         deletedFolders = 0
         ErrorFiles = 0

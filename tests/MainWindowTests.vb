@@ -62,6 +62,16 @@ Public Class MainWindowTests
         Click(window.btnClear)
         Assert.Equal("22", OnUI(window, Function() window.lblTotSize.Text))
         Assert.Empty(Output(window))
+        ' Sizes above 2 GB: a sparse file of 3 GB.
+        Using big As New IO.FileStream("C:/WINDOWS/Temp/big.tmp", IO.FileMode.Create)
+            big.SetLength(3221225472)
+        End Using
+        Click(window.btnRefresh)
+        Assert.Equal("3145750", OnUI(window, Function() window.lblTotSize.Text))
+        OnUI(window, Sub() window.LstRun.SelectedIndex = Array.IndexOf(Listed(window), "WINDOWS/Temp"))
+        Assert.Equal("3145736", OnUI(window, Function() window.lblDirSize.Text))
+        Assert.Empty(Output(window))
+        IO.File.Delete("C:/WINDOWS/Temp/big.tmp")
     End Sub
 
     <Fact> Public Sub DeleteSelectedEmptiesEveryCheckedFolderAndSumsUp()
