@@ -86,7 +86,7 @@ Partial Public Class DelTemp
         LstRun.SelectedItem = 0
         IntroSplash.updateinfo("Checking boot method...")
         IntroSplash.Refresh()
-        setRegistered()
+        setBootMethod()
         IntroSplash.updateinfo("Calculating harddrive disk space...")
         IntroSplash.Refresh()
         calculateHDD()
@@ -617,7 +617,7 @@ Partial Public Class DelTemp
             End
         End If
     End Sub
-    Private Sub setRegistered()
+    Private Sub setBootMethod()
         ' Any boot mode other than these three leaves bootmethod Nothing; results only adds its
         ' advice for "Normal".
         Select Case SystemInformation.BootMode
