@@ -595,7 +595,6 @@ Partial Public Class DelTemp
     End Sub
     Private Sub exits()
         Dim exitScreen As New ExitSplash
-        Dim counter As Integer = -1
         Me.Hide()
         exitScreen.Show()
         exitScreen.updated("Saving log file...")

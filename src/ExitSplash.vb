@@ -35,7 +35,6 @@ Partial Public Class ExitSplash
     End Sub
 
     Private Sub ExitSplash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim theban As Integer = -1
         Timer1.Start()
         Me.updated("Saving log file...")
         Me.Refresh()
