@@ -203,7 +203,7 @@ Partial Public Class DelTemp
     Private Sub populate(ByVal mainpath As String, ByVal folder As String, ByVal deleteAllInDir As Boolean)
         Dim mid As String
         Dim LFD As New DirectoryInfo(mainpath) 'LFD stands for large file delete
-        mid = LFD.FullName.ToString
+        mid = LFD.FullName
         ' Any exception ends the scan of the remaining siblings at this level and is reported with
         ' mid, the folder being scanned.
         Try
@@ -214,7 +214,7 @@ Partial Public Class DelTemp
             ' single name so only that child matches.
             Dim diar1 As DirectoryInfo() = LFD.GetDirectories(folder)
             For Each d In diar1
-                temp = d.Name.ToString.ToLower
+                temp = d.Name.ToLower
                 If temp = "history" Then
                     LstRun.Items.Add(d.FullName)
                 ElseIf temp = "local settings" Then
@@ -238,32 +238,32 @@ Partial Public Class DelTemp
                 End If
                 ' These probes run for every child, matched or not, so listed folders are searched
                 ' again for the same names one level down.
-                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Cookies")) Then
-                    populate(d.FullName.ToString, "Cookies", True)
+                If System.IO.Directory.Exists(Path.Combine(d.FullName, "Cookies")) Then
+                    populate(d.FullName, "Cookies", True)
                 End If
-                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "History")) Then
-                    populate(d.FullName.ToString, "History", True)
+                If System.IO.Directory.Exists(Path.Combine(d.FullName, "History")) Then
+                    populate(d.FullName, "History", True)
                 End If
-                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Local Settings")) Then
-                    populate(d.FullName.ToString, "Local Settings", False)
+                If System.IO.Directory.Exists(Path.Combine(d.FullName, "Local Settings")) Then
+                    populate(d.FullName, "Local Settings", False)
                 End If
-                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Recent")) Then
-                    populate(d.FullName.ToString, "Recent", True)
+                If System.IO.Directory.Exists(Path.Combine(d.FullName, "Recent")) Then
+                    populate(d.FullName, "Recent", True)
                 End If
-                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Temp")) Then
-                    populate(d.FullName.ToString, "Temp", True)
+                If System.IO.Directory.Exists(Path.Combine(d.FullName, "Temp")) Then
+                    populate(d.FullName, "Temp", True)
                 End If
-                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Temporary Internet Files")) Then
-                    populate(d.FullName.ToString, "Temporary Internet Files", True)
+                If System.IO.Directory.Exists(Path.Combine(d.FullName, "Temporary Internet Files")) Then
+                    populate(d.FullName, "Temporary Internet Files", True)
                 End If
-                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Prefetch")) Then
-                    populate(d.FullName.ToString, "Prefetch", True)
+                If System.IO.Directory.Exists(Path.Combine(d.FullName, "Prefetch")) Then
+                    populate(d.FullName, "Prefetch", True)
                 End If
-                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "Recycler")) Then
-                    populate(d.FullName.ToString, "Recycler", True)
+                If System.IO.Directory.Exists(Path.Combine(d.FullName, "Recycler")) Then
+                    populate(d.FullName, "Recycler", True)
                 End If
-                If System.IO.Directory.Exists(Path.Combine(d.FullName.ToString, "System Volume Information")) Then
-                    populate(d.FullName.ToString, "System Volume Information", True)
+                If System.IO.Directory.Exists(Path.Combine(d.FullName, "System Volume Information")) Then
+                    populate(d.FullName, "System Volume Information", True)
                 End If
 
             Next
@@ -401,16 +401,16 @@ Partial Public Class DelTemp
                 ' subfolders at this level; the files of this folder are still tried below.
                 Try
                     For Each odir In ldiInfo.GetDirectories("*")
-                        errfolder = odir.FullName.ToString
+                        errfolder = odir.FullName
                         ' Each child is emptied by this recursive call before Directory.Delete
                         ' below, because the single-argument Delete only removes an empty folder.
                         ' The folder passed in is never deleted itself, only what it holds.
-                        RecursiveDeleteDirectory(odir.FullName.ToString, AbDeleteSubDirectories, AbDeleteFolders)
+                        RecursiveDeleteDirectory(odir.FullName, AbDeleteSubDirectories, AbDeleteFolders)
                         If AbDeleteFolders = True Then
                             ' InStr uses the default binary comparison, so only a path holding
                             ' upper-case RECYCLER triggers SHEmptyRecycleBin. recycle stays
                             ' EMPTIED until results reports it.
-                            If InStr(odir.FullName.ToString, "RECYCLER") <> 0 Then
+                            If InStr(odir.FullName, "RECYCLER") <> 0 Then
                                 SHEmptyRecycleBin(Me.Handle.ToInt32(), "", SHERB_NOPROGRESSUI)
                                 recycle = "EMPTIED"
                             End If
@@ -637,7 +637,7 @@ Partial Public Class DelTemp
             ' The word match is case-sensitive. For such an entry every file collected from the
             ' Internet cache is deleted first, whatever path the entry names, before the entry's
             ' own tree is cleared.
-            If InStr(temp.ToString, "Internet") <> 0 Then
+            If InStr(temp, "Internet") <> 0 Then
                 lsttif.Items.Clear()
                 GetTempIFiles("*.*")
                 Dim delme
@@ -714,8 +714,7 @@ Partial Public Class DelTemp
     ''' 60 = 300 for "5 minutes". Text not listed here leaves the timer as it was.
     ''' </summary>
     Private Sub determineCountdown(ByVal input As String)
-        Dim temp As String = input
-        Select Case temp
+        Select Case input
             Case "Never"
                 globalcountdown = 0
                 CountdownClock.Stop()
